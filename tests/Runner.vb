@@ -41,6 +41,7 @@ Module Runner
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                     f.Hide()
                 Next
+                CloseFiles()
                 Directory.SetCurrentDirectory(home)
             End Try
         Next
@@ -85,6 +86,20 @@ Module Runner
                 unexpected.Add("form " & f.Text)
         End Select
         f.DialogResult = DialogResult.Cancel
+    End Sub
+
+    ''' <summary>
+    ''' Closes the files that a failed test left open under the programs' file numbers. The Visual
+    ''' Basic run-time keeps them per assembly and refuses late-bound FileClose calls, so this goes
+    ''' through its own per-assembly data.
+    ''' </summary>
+    Private Sub CloseFiles()
+        Dim inside As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Instance
+        Dim project As Object = GetType(CompilerServices.ProjectData).GetMethod("GetProjectData", inside).Invoke(Nothing, Nothing)
+        For Each program In AppDomain.CurrentDomain.GetAssemblies().Where(Function(a) a.GetReferencedAssemblies().Any(Function(r) r.Name = "Microsoft.VisualBasic"))
+            Dim data As Object = project.GetType().GetMethod("GetAssemblyData", inside).Invoke(project, {program})
+            GetType(FileSystem).GetMethod("CloseAllFiles", inside, Nothing, {data.GetType()}, Nothing).Invoke(Nothing, {data})
+        Next
     End Sub
 
     Private Function Descendants(ByVal c As Control) As List(Of Control)

@@ -98,7 +98,6 @@ Public Class Form2
             Write(1, dokoStr(0))
             For kaisu = 1 To 500
                 noInt(iInt) = iInt
-                kazuInt(iInt) = 500
                 Write(1, kazuInt(iInt))
                 Write(1, noInt(iInt))
                 Write(1, hizukeDtm(iInt))
@@ -192,6 +191,7 @@ Public Class Form2
             Next
             FileClose(1)
             angouka()
+        End If
             iriguchiheniInt = 0
             kowasuDtm = Now()
             kowasuDtm = DateAdd(DateInterval.Day, 1, kowasuDtm)
@@ -269,7 +269,6 @@ Public Class Form2
                 CheckBox4.Checked = kowasuBln
                 CheckBox4.Enabled = False
             End If
-        End If
         MsgBox("鍵を破壊しました。")
     End Sub
 

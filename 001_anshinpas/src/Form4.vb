@@ -160,8 +160,7 @@ Public Class Form4
         countInt = 1
     End Sub
     ''' <summary>
-    ''' Same scan as Button1, but over kenskukeyStr. The second Split overwrites the first, so only
-    ''' half-width spaces separate terms here.
+    ''' Same scan as Button1, but over kenskukeyStr.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         '検索　［ 像 ］のパスワードで検索　（文節）
@@ -172,9 +171,13 @@ Public Class Form4
         'ここで東〇を検索する。
         disptext1Str = TextBox1.Text
         '全角検索語、又（及び）半角検索語があるか調べる
-        kensa2Str = Split(disptext1Str, "　")
-        '中身をわける
-        kensa2Str = Split(disptext1Str, " ")
+        If System.Text.RegularExpressions.Regex.IsMatch(disptext1Str, "　") Then
+            '全角ならキーワードを　を区切りとして配列に分ける
+            kensa2Str = Split(disptext1Str, "　")
+        Else
+            '中身をわける
+            kensa2Str = Split(disptext1Str, " ")
+        End If
         '順に検索
         hatenInt = UBound(kensa2Str)
         ' Empty input stops here with no scan, and the selected entry is reset to 1.
@@ -289,7 +292,7 @@ Public Class Form4
         End If
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         If CheckBox1.Checked Then
             andchekuBln = True
             CheckBox1.Text = "ＡＮＤ"

@@ -197,7 +197,6 @@ Module Module1
         Dim rgndl As RijndaelManaged
         Dim cs As CryptoStream = Nothing
         Dim sr As StreamReader = Nothing
-        Dim sw As StreamWriter = Nothing
         rgndl = New RijndaelManaged
 
         'ファイルを復号化する
@@ -208,17 +207,15 @@ Module Module1
             cs = New CryptoStream(fs, rgndl.CreateDecryptor(bytKey, bytIV), CryptoStreamMode.Read)
             '暗号化されたデータを読み込むためのStreamReader
             sr = New StreamReader(cs, System.Text.Encoding.Default)
-            '復号化したファイル用のStreamWriter
-            Dim sjisEnc As System.Text.Encoding = System.Text.Encoding.GetEncoding("shift_jis")
-
-            sw = New StreamWriter(decryptoFilePath, True, sjisEnc)
+            '復号化したファイル:Inputで読むのと同じFileOpenで書く
+            FileOpen(21, decryptoFilePath, OpenMode.Append)
 
             '読み込みと書き込み
-            sw.Write(sr.ReadToEnd())
+            Print(21, sr.ReadToEnd())
 
             '閉じる
             sr.Close()
-            sw.Close()
+            FileClose(21)
             fs.Close()
             cs.Close()
 
