@@ -95,4 +95,39 @@ Module Module1
         FileClose(1)
     End Function
 
+    '******************************************************
+    '*                     スタート
+    '******************************************************
+    ''' <summary>
+    ''' Reads yotei.dat in the order funDetaOut writes it, and the phrase list that Form3 writes,
+    ''' before Form2 is made, because Form2_Load already saves the table through subKakikomi.
+    ''' </summary>
+    Public Sub Main()
+        Dim i As Integer
+        'データの読み込み
+        If Dir("yotei.dat") <> "" Then
+            FileOpen(1, "yotei.dat", OpenMode.Input)
+            Input(1, intYMDKAzu)
+            For i = 0 To intYMDKAzu - 1
+                Input(1, strYMDDate(i, 0))
+                Input(1, strYMDDate(i, 2))
+                Input(1, strYMDDate(i, 1))
+            Next i
+            FileClose(1)
+        End If
+        '予定セットの読み込み　無ければ空の１件
+        strItem(0) = ""
+        If Dir("yoteiset.dat") <> "" Then
+            FileOpen(1, "yoteiset.dat", OpenMode.Input)
+            For i = 0 To 30
+                Input(1, strItem(i))
+            Next i
+            FileClose(1)
+        End If
+        intMyYya = Year(Now)
+        intMyMon = Month(Now)
+        intMyDay = Microsoft.VisualBasic.Day(Now)
+        Application.Run(New Form2)
+    End Sub
+
 End Module
