@@ -48,6 +48,16 @@ Module AnshinPasTests
         entry.Button4.PerformClick()
     End Sub
 
+    ''' <summary>Logs in after a restart, saves entries 1 and 2, and goes back to entry 1.</summary>
+    Private Function TwoEntries(ByVal site1 As String, ByVal keyword1 As String, ByVal site2 As String, ByVal keyword2 As String) As Form3
+        Dim entry As Form3 = LogIn(Restarted(), "anshin_pas")
+        Save(entry, site1, "", keyword1)
+        entry.Button1.PerformClick()
+        Save(entry, site2, "", keyword2)
+        entry.Button2.PerformClick()
+        Return entry
+    End Function
+
     Private Function Search(ByVal entry As Form3, ByVal words As String) As Form4
         entry.Button5.PerformClick()
         Dim search1 As Form4 = Shown(Of Form4)().Single()
@@ -228,11 +238,7 @@ Module AnshinPasTests
 
     ''' <summary>どこのパスワードで検索, with and without case.</summary>
     Public Sub SearchBySiteName()
-        Dim entry As Form3 = LogIn(Restarted(), "anshin_pas")
-        Save(entry, "Mail", "", "")
-        entry.Button1.PerformClick()
-        Save(entry, "Bank Tokyo", "", "")
-        Dim search1 As Form4 = Search(entry, "bank")
+        Dim search1 As Form4 = Search(TwoEntries("Mail", "", "Bank Tokyo", ""), "bank")
         search1.CheckBox2.Checked = True
         Answers.Enqueue("OK")
         search1.Button1.PerformClick()
@@ -241,18 +247,14 @@ Module AnshinPasTests
         Answers.Enqueue("OK")
         search1.Button1.PerformClick()
         Same("見つかったよ。", Seen.Last(), "case ignored")
-        entry = Shown(Of Form3)().Single()
-        Same("2", entry.TextBox7.Text, "entry found")
-        Same("Bank Tokyo", entry.TextBox1.Text, "site found")
+        Dim found As Form3 = Shown(Of Form3)().Single()
+        Same("2", found.TextBox7.Text, "entry found")
+        Same("Bank Tokyo", found.TextBox1.Text, "site found")
     End Sub
 
     ''' <summary>検索キーワードで検索: words split at either space, AND and OR, no keyword.</summary>
     Public Sub SearchByKeyword()
-        Dim entry As Form3 = LogIn(Restarted(), "anshin_pas")
-        Save(entry, "card", "", "money card")
-        entry.Button1.PerformClick()
-        Save(entry, "mail", "", "web mail")
-        Dim search1 As Form4 = Search(entry, "")
+        Dim search1 As Form4 = Search(TwoEntries("card", "money card", "mail", "web mail"), "")
         Answers.Enqueue("OK")
         search1.Button2.PerformClick()
         Same("検索語がありません。", Seen.Last(), "no keyword")
@@ -265,7 +267,7 @@ Module AnshinPasTests
         Answers.Enqueue("OK")
         search1.Button2.PerformClick()
         Same("見つかったよ。", Seen.Last(), "OR of two words")
-        Same("mail", Shown(Of Form3)().Single().TextBox1.Text, "entry with one of the words")
+        Same("card", Shown(Of Form3)().Single().TextBox1.Text, "entry with one of the words")
         search1 = Search(Shown(Of Form3)().Single(), "mail web")
         Answers.Enqueue("OK")
         search1.Button2.PerformClick()

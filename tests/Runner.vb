@@ -23,6 +23,9 @@ Module Runner
             Dim folder As String = Path.Combine(Path.GetTempPath(), "tests_" & Guid.NewGuid().ToString("N"))
             Directory.CreateDirectory(folder)
             Directory.SetCurrentDirectory(folder)
+            ' Mono's file dialog opens in the last folder it kept, an earlier test's folder that is
+            ' gone by now, and then stops at a message of its own: it opens here instead.
+            GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("SetValue").Invoke(Nothing, {"FileDialog", "LastFolder", folder})
             Answers.Clear()
             Seen.Clear()
             unexpected.Clear()
@@ -36,6 +39,7 @@ Module Runner
                 failed += 1
                 Dim reason As Exception = If(TypeOf ex Is Reflection.TargetInvocationException, ex.InnerException, ex)
                 Console.WriteLine("FAIL " & name & ": " & reason.Message)
+                Console.WriteLine("messages seen: " & String.Join(" / ", Seen))
                 Console.WriteLine(reason.StackTrace)
             Finally
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
@@ -43,6 +47,7 @@ Module Runner
                 Next
                 CloseFiles()
                 Directory.SetCurrentDirectory(home)
+                Directory.Delete(folder, True)
             End Try
         Next
         Console.WriteLine(passed & " passed, " & failed & " failed")
@@ -50,9 +55,9 @@ Module Runner
     End Sub
 
     Private Sub Watch_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles watch.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.Modal And f.Visible Then Answer(f)
-        Next
+        ' Only the topmost modal form takes input.
+        Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(m) m.Modal And m.Visible)
+        If f IsNot Nothing Then Answer(f)
     End Sub
 
     Private Sub Answer(ByVal f As Form)
