@@ -204,7 +204,10 @@ Module AnshinPasTests
         Same("1", entry.TextBox7.Text, "after no number")
     End Sub
 
-    ''' <summary>書込 keeps the entry across a restart; 隠しておく hides its password.</summary>
+    ''' <summary>
+    ''' 書込 keeps the entry across a restart, refuses a password with a character outside the set,
+    ''' and leaves the plain file when encrypting fails; 隠しておく hides the password.
+    ''' </summary>
     Public Sub EntryFormSavesAnEntry()
         Dim entry As Form3 = LogIn(Restarted(), "anshin_pas")
         entry.Button3.PerformClick()
@@ -220,11 +223,11 @@ Module AnshinPasTests
         entry.CheckBox1.Checked = False
         Same("Pw_1.x", entry.TextBox10.Text, "shown")
         entry.Button1.PerformClick()
-        Answers.Enqueue("OK")
         Save(entry, "mail", "ab☆c", "")
-        Same("パスワードに不適切な文字が使われています。", Seen(Seen.Count - 2), "character outside the set")
-        Same("abc", entry.TextBox10.Text, "password without it")
+        Same("パスワードに不適切な文字が使われています。", Seen.Last(), "character outside the set")
+        Same("ab☆c", entry.TextBox10.Text, "password left to be mended")
         entry = LogIn(Start(), "anshin_pas")
+        Same("", dokoStr(2), "entry saved with that password")
         Same("銀行", entry.TextBox1.Text, "site")
         Same("me", entry.TextBox9.Text, "id")
         Same("誕生日", entry.TextBox4.Text, "hint")
@@ -234,11 +237,19 @@ Module AnshinPasTests
         Same("●非公開●", entry.TextBox10.Text, "password hidden after a restart")
         entry.CheckBox1.Checked = False
         Same("Pw_1.x", entry.TextBox10.Text, "password after a restart")
+        ' When Encrypto.txt can't be written, the plain file keeps the entries.
+        File.Delete("Encrypto.txt")
+        Directory.CreateDirectory("Encrypto.txt")
+        Answers.Enqueue("OK")
+        Save(entry, "銀行2", "", "")
+        Check(File.ReadAllText("kioku5.dat").Contains("""銀行2"""), "plain file emptied when encrypting failed")
     End Sub
 
-    ''' <summary>どこのパスワードで検索, with and without case.</summary>
+    ''' <summary>どこのパスワードで検索, with and without case; 検索 with no entry number starts at 1.</summary>
     Public Sub SearchBySiteName()
-        Dim search1 As Form4 = Search(TwoEntries("Mail", "", "Bank Tokyo", ""), "bank")
+        Dim entry As Form3 = TwoEntries("Mail", "", "Bank (Tokyo)", "")
+        entry.TextBox7.Text = ""
+        Dim search1 As Form4 = Search(entry, "(tokyo")
         search1.CheckBox2.Checked = True
         Answers.Enqueue("OK")
         search1.Button1.PerformClick()
@@ -249,12 +260,12 @@ Module AnshinPasTests
         Same("見つかったよ。", Seen.Last(), "case ignored")
         Dim found As Form3 = Shown(Of Form3)().Single()
         Same("2", found.TextBox7.Text, "entry found")
-        Same("Bank Tokyo", found.TextBox1.Text, "site found")
+        Same("Bank (Tokyo)", found.TextBox1.Text, "site found")
     End Sub
 
     ''' <summary>検索キーワードで検索: words split at either space, AND and OR, no keyword.</summary>
     Public Sub SearchByKeyword()
-        Dim search1 As Form4 = Search(TwoEntries("card", "money card", "mail", "web mail"), "")
+        Dim search1 As Form4 = Search(TwoEntries("card", "money card", "mail", "web mail c++"), "")
         Answers.Enqueue("OK")
         search1.Button2.PerformClick()
         Same("検索語がありません。", Seen.Last(), "no keyword")
@@ -268,7 +279,7 @@ Module AnshinPasTests
         search1.Button2.PerformClick()
         Same("見つかったよ。", Seen.Last(), "OR of two words")
         Same("card", Shown(Of Form3)().Single().TextBox1.Text, "entry with one of the words")
-        search1 = Search(Shown(Of Form3)().Single(), "mail web")
+        search1 = Search(Shown(Of Form3)().Single(), "c++ web")
         Answers.Enqueue("OK")
         search1.Button2.PerformClick()
         Same("2", Shown(Of Form3)().Single().TextBox7.Text, "entry with both words")

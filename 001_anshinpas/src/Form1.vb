@@ -321,7 +321,7 @@ Partial Public Class Form1
                 TextBox2.Text = "ただいま鍵を壊しています。１日待って"
 
             Else
-                aimotoStr = "このプログラムの名前"
+                aimotoStr = "このプログラムの名"
 
                 aikotobaStr = "anshin_pas"
                 hintoStr = "実行ファイルの名前です"

@@ -133,7 +133,7 @@ Public Class Form2
         If kowasuBln = True Then
 
             FileOpen(1, "kioku5.dat", OpenMode.Output)
-            aimotoStr = "このプログラムの名前"
+            aimotoStr = "このプログラムの名"
             aikotobaStr = "anshin_pas"
             hintoStr = "実行ファイルの名前です"
             pasStr = "anshin_pas"

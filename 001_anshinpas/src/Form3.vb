@@ -31,7 +31,7 @@ Public Class Form3
         Try
             If TextBox7.Text >= 0 And TextBox7.Text <= 500 Then
                 TextBox7.Text = countInt
-            Else
+            ElseIf TextBox7.Text > 500 Then
                 TextBox7.Text = 500
                 countInt = 500
             End If
@@ -76,7 +76,7 @@ metin:
         Try
             If TextBox7.Text >= 0 And TextBox7.Text <= 500 Then
                 TextBox7.Text = countInt
-            Else
+            ElseIf TextBox7.Text > 500 Then
                 TextBox7.Text = 500
                 countInt = 500
             End If
@@ -177,7 +177,11 @@ matae:
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Dim theform As New Form4
-        basyoInt = TextBox7.Text
+        Try
+            basyoInt = TextBox7.Text
+        Catch
+            basyoInt = 1
+        End Try
         If basyoInt > 500 Or basyoInt < 1 Then
             basyoInt = 1
         End If
@@ -213,6 +217,7 @@ matae:
                 mojistr = mojistr & Asc(Moji) + intkazu & "+"
             Else
                 MsgBox("パスワードに不適切な文字が使われています。")
+                Exit Sub
             End If
             i += 1
         Loop

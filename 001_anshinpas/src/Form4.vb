@@ -87,6 +87,7 @@ Public Class Form4
             ' next search starts from the top.
             kensakobasyo1Int = 1
             countInt = 1
+            Exit Sub
         End If
         'ワード検索
         disptext1Str = TextBox1.Text
@@ -124,9 +125,9 @@ Public Class Form4
                     dokostr2 = LCase(dokoStr(kensakobasyo1Int))
                     kensakuwordStr = LCase(kensa1Str(kaisuInt))
                 End If
-                ' Each term is used as a regex pattern, so . * ( and similar characters act as
-                ' pattern syntax. An empty term matches any string.
-                If System.Text.RegularExpressions.Regex.IsMatch(dokostr2, kensakuwordStr) Then
+                ' Each term is matched as plain text, so . * ( and similar characters stand for
+                ' themselves. An empty term matches any string.
+                If System.Text.RegularExpressions.Regex.IsMatch(dokostr2, System.Text.RegularExpressions.Regex.Escape(kensakuwordStr)) Then
                     'もし kazuInt > ０　=　見つかったよ
                     kazuInt = kazuInt + 1
                     'ＡＮＤかＯＲか
@@ -212,7 +213,7 @@ Public Class Form4
                     dokostr2 = LCase(kenskukeyStr(kensakobasyo2Int))
                     kensakuwordStr = LCase(kensa2Str(kaisuInt))
                 End If
-                If System.Text.RegularExpressions.Regex.IsMatch(dokostr2, kensakuwordStr) Then
+                If System.Text.RegularExpressions.Regex.IsMatch(dokostr2, System.Text.RegularExpressions.Regex.Escape(kensakuwordStr)) Then
                     'もし kazuInt > ０　=　見つかったよ
                     kazuInt = kazuInt + 1
                     'ＡＮＤかＯＲか

@@ -146,7 +146,11 @@ Module Module1
             fs.Close()
             cs.Close()
         Catch ex As Exception
+            If Not sr Is Nothing Then sr.Close()
+            If Not fs Is Nothing Then fs.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+            '暗号化できなかったので、平文のファイルは消さない
+            Exit Sub
         End Try
         If deta5 = 1 Then
             FileOpen(2, "kioku5.dat", OpenMode.Output)
@@ -220,6 +224,8 @@ Module Module1
             cs.Close()
 
         Catch ex As Exception
+            FileClose(21)
+            If Not fs Is Nothing Then fs.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
