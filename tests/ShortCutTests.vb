@@ -15,12 +15,23 @@ Module ShortCutTests
         Return f
     End Function
 
-    ''' <summary>S2: the desktop .lnk goes into Startup and, as a spare, into the program's folder.</summary>
+    ''' <summary>
+    ''' S2: the picked .lnk goes into Startup and, as a spare, into the program's folder, both named
+    ''' from the text box. Cancelled picks after スタートアップ kept a link copy nothing.
+    ''' </summary>
     Public Sub StartupRegistrationCopiesTheLink()
         Dim f As Short_Cut.Form1 = NewForm()
-        File.WriteAllText(desktop & "/tool.lnk", "link")
+        File.WriteAllText(desktop & "/app.lnk", "link")
+        File.WriteAllText(startup & "/old.lnk", "old")
         f.TextBox1.Text = "tool"
-        For Each reply As String In {"No", "Yes", Path.GetFullPath(desktop & "/tool.lnk"), "Yes", "OK", "", "OK", "No"}
+        For Each reply As String In {"OK", Path.GetFullPath(startup & "/old.lnk"), "No", "No", "Yes", "", "No", "Yes", ""}
+            Answers.Enqueue(reply)
+        Next
+        f.Button2.PerformClick()
+        f.Button1.PerformClick()
+        f.Button1.PerformClick()
+        Check(Not File.Exists(startup & "/tool.lnk"), "a cancelled pick registered a link")
+        For Each reply As String In {"No", "Yes", Path.GetFullPath(desktop & "/app.lnk"), "Yes", "OK", "", "OK", "No"}
             Answers.Enqueue(reply)
         Next
         f.Button1.PerformClick()

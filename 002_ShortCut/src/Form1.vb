@@ -21,12 +21,12 @@ Public Class Form1
             'はじめのファイル名を指定する
             OpenFileDialog1.FileName = ""
             OpenFileDialog1.InitialDirectory = stCurrentDir
-
+            myname = ""
             If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 myname = OpenFileDialog1.FileName
 
             End If
-            ' myname is a field, so a cancelled dialog keeps whatever value it held before.
+            ' A cancelled dialog leaves myname empty.
             If myname = "" Then
                 Exit Sub
             End If
@@ -109,8 +109,7 @@ Public Class Form1
         Dim linkfilename As String
 
         username = Environment.UserName ' デスクトップ用
-        ' This is the copy source below. It matches the shortcut made above only when the desktop
-        ' is at this default path.
+        ' The copy below takes the picked shortcut instead, wherever the desktop is.
         filename = "C:\Users\" + username + "\Desktop\" + fnameis
         linkfilename = "C:\Users\" + username + "\AppData\Roaming\Microsoft\Windows\Start Menu\Programs\Startup\" + fnameis
 
@@ -123,11 +122,12 @@ Public Class Form1
         OpenFileDialog1.InitialDirectory = "C:\Users\" + username + "\Desktop"
 
         'ダイアログを表示する
+        myname = ""
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             myname = OpenFileDialog1.FileName
-
+            filename = myname
         End If
-        ' Only whether a file was picked matters here. The copy always uses filename.
+        ' A cancelled dialog leaves myname empty, and nothing is copied.
         If myname = "" Then
             Exit Sub
         End If
