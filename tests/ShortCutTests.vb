@@ -24,11 +24,13 @@ Module ShortCutTests
         File.WriteAllText(desktop & "/app.lnk", "link")
         File.WriteAllText(startup & "/old.lnk", "old")
         f.TextBox1.Text = "tool"
-        For Each reply As String In {"OK", Path.GetFullPath(startup & "/old.lnk"), "No", "No", "Yes", "", "No", "Yes", ""}
+        Dim old As String = Path.GetFullPath(startup & "/old.lnk")
+        For Each reply As String In {"OK", old, "No", "No", "No", "Yes", "", "OK", old, "No", "No", "Yes", ""}
             Answers.Enqueue(reply)
         Next
         f.Button2.PerformClick()
         f.Button1.PerformClick()
+        f.Button2.PerformClick()
         f.Button1.PerformClick()
         Check(Not File.Exists(startup & "/tool.lnk"), "a cancelled pick registered a link")
         For Each reply As String In {"No", "Yes", Path.GetFullPath(desktop & "/app.lnk"), "Yes", "OK", "", "OK", "No"}
