@@ -137,6 +137,11 @@ Module AnshinPasTests
         manage1.Button1.PerformClick()
         Same("パスワードが一致していません", Seen.Last(), "mismatch")
         manage1.TextBox5.Text = "new_pass"
+        manage1.TextBox3.Text = "空の""色"""
+        Answers.Enqueue("OK")
+        manage1.Button1.PerformClick()
+        Same("""は使えません。", Seen.Last(), "a double quote")
+        manage1.TextBox3.Text = "空の色"
         Answers.Enqueue("OK")
         manage1.Button1.PerformClick()
         Same("書込完了", Seen.Last(), "change")
@@ -205,8 +210,9 @@ Module AnshinPasTests
     End Sub
 
     ''' <summary>
-    ''' 書込 keeps the entry across a restart, refuses a password with a character outside the set,
-    ''' and leaves the plain file when encrypting fails; 隠しておく hides the password.
+    ''' 書込 keeps the entry across a restart, refuses a password with a character outside the set or
+    ''' text with a double quote, and leaves the plain file when encrypting fails; 隠しておく hides
+    ''' the password.
     ''' </summary>
     Public Sub EntryFormSavesAnEntry()
         Dim entry As Form3 = LogIn(Restarted(), "anshin_pas")
@@ -226,6 +232,9 @@ Module AnshinPasTests
         Save(entry, "mail", "ab☆c", "")
         Same("パスワードに不適切な文字が使われています。", Seen.Last(), "character outside the set")
         Same("ab☆c", entry.TextBox10.Text, "password left to be mended")
+        entry.TextBox6.Text = "PIN ""1234"""
+        Save(entry, "mail", "abc", "")
+        Same("""は使えません。", Seen.Last(), "a double quote")
         entry = LogIn(Start(), "anshin_pas")
         Same("", dokoStr(2), "entry saved with that password")
         Same("銀行", entry.TextBox1.Text, "site")

@@ -46,6 +46,11 @@ Public Class Form2
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        '"はファイルから読み戻せない
+        If InStr(TextBox1.Text & TextBox3.Text, """") > 0 Then
+            MsgBox("""は使えません。")
+            Exit Sub
+        End If
         iriguchiheniInt = Int(Rnd() * 100)
         If iriguchiheniInt = 0 Then
             iriguchiheniInt = Int(Rnd() * 99) + 1

@@ -204,6 +204,11 @@ matae:
             CheckBox1.Checked = False
             Exit Sub
         End If
+        '"はファイルから読み戻せない
+        If InStr(TextBox1.Text & TextBox9.Text & TextBox4.Text & TextBox5.Text & TextBox6.Text, """") > 0 Then
+            MsgBox("""は使えません。")
+            Exit Sub
+        End If
 
         intkazu = Int(Rnd() * 100)
         If intkazu = 0 Then intkazu = Int(Rnd() * 99) + 1
