@@ -16,7 +16,7 @@ Module ShortCutTests
     End Function
 
     ''' <summary>
-    ''' S2: the picked .lnk goes into Startup and, as a spare, into the program's folder, both named
+    ''' The picked .lnk goes into Startup and, as a spare, into the program's folder, both named
     ''' from the text box. Cancelled picks after スタートアップ kept a link copy nothing.
     ''' </summary>
     Public Sub StartupRegistrationCopiesTheLink()
@@ -42,7 +42,7 @@ Module ShortCutTests
         Same("PCを再起動すると有効になります。", Seen(Seen.Count - 2), "restart note")
     End Sub
 
-    ''' <summary>S3: No keeps the picked .lnk, Yes deletes it.</summary>
+    ''' <summary>No keeps the picked .lnk, Yes deletes it.</summary>
     Public Sub StartupRemovalDeletesOnlyWhenConfirmed()
         Dim f As Short_Cut.Form1 = NewForm()
         File.WriteAllText(startup & "/tool.lnk", "link")

@@ -6,7 +6,6 @@ Public Class Form1
     Dim msbox As MsgBoxResult
     Dim stCurrentDir As String = IO.Directory.GetCurrentDirectory()
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim CurrentPath As String = System.IO.Directory.GetCurrentDirectory()
     End Sub
 
 
@@ -38,13 +37,12 @@ Public Class Form1
 
             myname = mynames(UBound(mynames))
 
-            Dim dirParts As String() = mynames
             ' Resizing to UBound drops the last element, leaving only the folder parts. For
             ' example, "C:\Tools\app.exe" splits into {"C:", "Tools", "app.exe"}, UBound is 2, and
             ' the resize keeps {"C:", "Tools"}, which joins back to "C:\Tools".
-            Array.Resize(dirParts, UBound(mynames))
+            Array.Resize(mynames, UBound(mynames))
 
-            Dim folderPath As String = String.Join("\", dirParts)
+            Dim folderPath As String = String.Join("\", mynames)
             MessageBox.Show(folderPath)
             ' This must be set before the WorkingDirectory below. It is also where a spare copy of
             ' the shortcut is saved later.
@@ -60,34 +58,30 @@ Public Class Form1
 
             'アイコンとパスを作成して
             Dim LnkPath As String
-            Dim ExePath As String
             LnkPath = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), fnameis)
 
-
-            '実行するファイル
-            ExePath = strExe
             'アイコンの作成
             Dim t As Type = Type.GetTypeFromCLSID(New Guid("72C24DD5-D70A-438B-8A42-98424B88AFB8"))
-            Dim o As Object = Activator.CreateInstance(t)
+            Dim shell As Object = Activator.CreateInstance(t)
 
-            Dim retval As Object
-            retval = t.InvokeMember("CreateShortcut", _
+            Dim shortcut As Object
+            shortcut = t.InvokeMember("CreateShortcut", _
                 System.Reflection.BindingFlags.InvokeMethod, _
-                Nothing, o, New Object() {LnkPath})
+                Nothing, shell, New Object() {LnkPath})
 
             t.InvokeMember("TargetPath", _
-                Reflection.BindingFlags.SetProperty, Nothing, retval, New Object() {ExePath})
+                Reflection.BindingFlags.SetProperty, Nothing, shortcut, New Object() {strExe})
             t.InvokeMember("WorkingDirectory", _
-                Reflection.BindingFlags.SetProperty, Nothing, retval, New Object() {stCurrentDir})
+                Reflection.BindingFlags.SetProperty, Nothing, shortcut, New Object() {stCurrentDir})
 
             ' Nothing is written to disk until Save is called.
             t.InvokeMember("Save", _
-                Reflection.BindingFlags.InvokeMethod, Nothing, retval, Nothing)
+                Reflection.BindingFlags.InvokeMethod, Nothing, shortcut, Nothing)
 
 
             ' The shortcut object is released before the object that created it.
-            Runtime.InteropServices.Marshal.FinalReleaseComObject(retval)
-            Runtime.InteropServices.Marshal.FinalReleaseComObject(o)
+            Runtime.InteropServices.Marshal.FinalReleaseComObject(shortcut)
+            Runtime.InteropServices.Marshal.FinalReleaseComObject(shell)
             msbox = MsgBox("ショートカットアイコン作成終わりす。", MsgBoxStyle.YesNo)
             ' Answering No goes on to the startup registration prompt.
             If msbox = MsgBoxResult.Yes Then
@@ -137,14 +131,14 @@ Public Class Form1
 
         '  操作しているフォルダをコピーします
 
-        Dim variable As String
+        Dim sparefilename As String
         ' This uses stCurrentDir, which may have been changed to the chosen program's folder.
-        variable = (stCurrentDir + "\" + fnameis)
+        sparefilename = (stCurrentDir + "\" + fnameis)
 
         msbox = MsgBox("実行したディレクトリにアイコンの控えを登録しますか?", MsgBoxStyle.YesNo)
         If msbox = MsgBoxResult.Yes Then
-            MessageBox.Show(filename + " を " + variable)
-            FileCopy(filename, variable)
+            MessageBox.Show(filename + " を " + sparefilename)
+            FileCopy(filename, sparefilename)
         End If
         myname = ""
 
@@ -167,14 +161,7 @@ Public Class Form1
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim username As String
-        Dim strCurrentDir As String
-        Dim filename As String
-        Dim linkfilename As String
-        Dim tempint As Integer = 0
-        strCurrentDir = IO.Directory.GetCurrentDirectory()
         username = Environment.UserName ' デスクトップ用
-        filename = "C:\Users\" + username + "\Desktop\" + fnameis
-        linkfilename = "C:\Users\" + username + "\AppData\Roaming\Microsoft\Windows\Start Menu\Programs\Startup\" + fnameis
         MessageBox.Show(IO.Directory.GetCurrentDirectory())
 
         myname = ""
