@@ -34,7 +34,7 @@ Partial Public Class Form1
     Dim pa1() As String
     Dim pa2() As String, iiInt As Integer
 
-#Region "kiokiu"
+#Region "kioku"
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim myrij As New System.Security.Cryptography.RijndaelManaged
         myrij.GenerateKey()
@@ -42,11 +42,11 @@ Partial Public Class Form1
         bytKey = myrij.Key
         bytIV = myrij.IV
 
-        Dim filemykey As String = "mykye.dat", pa() As String, pa1() As String
-        Dim pa2() As String, ipas As Integer, aikotoba_wStr As String, pas_wStr As String, oo As IO.FileInfo
+        Dim pa() As String, pa1() As String
+        Dim pa2() As String, ipas As Integer, aikotoba_wStr As String, pas_wStr As String, kiokuInfo As IO.FileInfo
         Dim myInt As Integer, myhantei As Integer
-        Dim pasuwaado As IO.FileInfo
-        oo = New IO.FileInfo("kioku5.dat")
+        Dim mykeyInfo As IO.FileInfo
+        kiokuInfo = New IO.FileInfo("kioku5.dat")
         myInt = 0
         dokoStr(0) = ""
 
@@ -59,16 +59,16 @@ Partial Public Class Form1
             FileOpen(5, "mykye.dat", OpenMode.Output)
             FileClose(5)
         End If
-        pasuwaado = New IO.FileInfo("mykye.dat")
-        myInt = pasuwaado.Length
+        mykeyInfo = New IO.FileInfo("mykye.dat")
+        myInt = mykeyInfo.Length
         myhantei = 0
         If myInt < 30 Then
             If Dir("kioku5.dat") = "" Then
                 FileOpen(5, "kioku5.dat", OpenMode.Output)
                 FileClose(5)
             End If
-            oo = New IO.FileInfo("kioku5.dat")
-            myInt = oo.Length
+            kiokuInfo = New IO.FileInfo("kioku5.dat")
+            myInt = kiokuInfo.Length
 
             If myInt > 30 Then
                 angouka()
@@ -79,7 +79,7 @@ Partial Public Class Form1
 
                 MsgBox("ファイルがありません作成します。")
 
-                strstatoset = 1
+                intstatoset = 1
 
                 kowasuBln = True
                 aimotoStr = "このプログラムの名"
@@ -178,15 +178,15 @@ Partial Public Class Form1
 
             End If
         End If
-        oo = New IO.FileInfo("kioku5.dat")
-        myInt = oo.Length
+        kiokuInfo = New IO.FileInfo("kioku5.dat")
+        myInt = kiokuInfo.Length
 
         If Dir("Encrypto.txt") <> "" And myInt < 30 Then
             fukugouka()
         End If
 
-        oo = New IO.FileInfo("kioku5.dat")
-        myInt = oo.Length
+        kiokuInfo = New IO.FileInfo("kioku5.dat")
+        myInt = kiokuInfo.Length
 
         If myInt > 30 Then
             Dim tikan As Integer

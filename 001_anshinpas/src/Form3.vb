@@ -4,8 +4,6 @@ Public Class Form3
     Dim aikotoba_wStr, pas_wStr As String
     Dim i As Integer
 
-    Property TextBox3() As Object
-
     Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TextBox7.Text = noInt(countInt)
         TextBox8.Text = hizukeDtm(countInt)
@@ -195,7 +193,6 @@ matae:
         Dim nagasa As Integer
         Dim Moji, mojistr As String
         Dim intkazu As Integer
-        Dim lnInt As Integer = 0
 
         Dim line() As String
         Dim lnx As Integer

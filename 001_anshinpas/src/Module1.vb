@@ -1,4 +1,4 @@
-Imports System.text
+Imports System.Text
 Imports System.IO
 Imports System.Security.Cryptography
 
@@ -36,7 +36,7 @@ Module Module1
     Public pasStr As String
     Public deta5 As Integer = 1
     Public intmytest As Integer = 0
-    Public strstatoset As Integer = 0
+    Public intstatoset As Integer = 0
 
 
     Public bytKey() As Byte
@@ -62,8 +62,8 @@ Module Module1
     Public Sub angouka()
 
         Dim i As Integer = 0
-        Dim aaa As String = ""
-        Dim bbb As String = ""
+        Dim strKey As String = ""
+        Dim strIV As String = ""
         Dim rnd As New Random
         Dim dm As String = "A"
         Dim ss As Integer = rnd.Next(6)
@@ -87,7 +87,7 @@ Module Module1
                 dm = "A"
             End If
             If i = bytKey.Length - 1 Then dm = ""
-            aaa = aaa & CStr(bytKey(i)) & dm
+            strKey = strKey & bytKey(i) & dm
         Next i
 
         '初期化ベクタ値を文字列に変換(ランダム化)
@@ -109,13 +109,13 @@ Module Module1
                 dm = "A"
             End If
             If i = bytIV.Length - 1 Then dm = ""
-            bbb = bbb & CStr(bytIV(i)) & dm
+            strIV = strIV & bytIV(i) & dm
         Next i
 
         '秘密キー、初期化ベクタの値が保存されているファイルに書き込む
         FileOpen(2, "mykye.dat", OpenMode.Output)
-        Write(2, aaa)
-        Write(2, bbb)
+        Write(2, strKey)
+        Write(2, strIV)
         FileClose(2)
 
         Dim rgndl As RijndaelManaged
@@ -166,8 +166,8 @@ Module Module1
     '---------------------------------------------------------------------------------------------------
     Public Sub fukugouka()
         Dim i As Integer = 0
-        Dim aaa As String = ""
-        Dim bbb As String = ""
+        Dim strKey As String = ""
+        Dim strIV As String = ""
 
         If Dir("mykye.dat", FileAttribute.Normal) = "" Then
             MessageBox.Show("暗号化、復号化する際には、同一の値の秘密キー、初期化ベクタを使用のデータがありません。")
@@ -175,8 +175,8 @@ Module Module1
         End If
 
         FileOpen(2, "mykye.dat", OpenMode.Input)
-        Input(2, aaa)
-        Input(2, bbb)
+        Input(2, strKey)
+        Input(2, strIV)
         FileClose(2)
 
 
@@ -185,15 +185,15 @@ Module Module1
             FileOpen(21, decryptoFilePath, OpenMode.Output)
             FileClose(21)
         End If
-        aaa = System.Text.RegularExpressions.Regex.Replace(aaa, "[ABCDEF]", " ")
-        bbb = System.Text.RegularExpressions.Regex.Replace(bbb, "[ABCDEF]", " ")
-        Dim splitItem() As String = Split(aaa, " ", -1, CompareMethod.Text)
+        strKey = System.Text.RegularExpressions.Regex.Replace(strKey, "[ABCDEF]", " ")
+        strIV = System.Text.RegularExpressions.Regex.Replace(strIV, "[ABCDEF]", " ")
+        Dim splitItem() As String = Split(strKey, " ", -1, CompareMethod.Text)
 
         For i = 0 To splitItem.Length - 1
             bytKey(i) = CByte(splitItem(i))
         Next i
 
-        Dim splitItem2() As String = Split(bbb, " ", -1, CompareMethod.Text)
+        Dim splitItem2() As String = Split(strIV, " ", -1, CompareMethod.Text)
         For i = 0 To splitItem2.Length - 1
             bytIV(i) = CByte(splitItem2(i))
         Next i
