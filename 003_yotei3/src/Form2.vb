@@ -21,15 +21,15 @@ Public Class Form2
     ''' <summary>
     ''' intTugi counts the pages already filled to eight rows. Paging uses it to pick which of the
     ''' day's entries go on screen: entries intTugi*8+1 to intTugi*8+8. blnHenkou is set by
-    ''' subHenkoCeku when any box differs from its snapshot.
+    ''' subHenkoCheku when any box differs from its snapshot.
     ''' </summary>
     Dim intTugi As Integer = 0, strMyMon As String, strMyDay As String, blnHenkou As Boolean
     ''' <summary>
     ''' Fills the list boxes and pickers, then shows the first page of the entries whose date equals
-    ''' intMyYya, intMyMon and intMyDay.
+    ''' intMyYear, intMyMon and intMyDay.
     ''' </summary>
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim i As Integer, intCount As Integer = 1, frmHyoji As New Form3
+        Dim i As Integer, intCount As Integer = 1
         sinttime = 300
         ComboBox1.Items.Add("00")
         ComboBox1.Items.Add("01")
@@ -132,13 +132,13 @@ Public Class Form2
         ' Setting the picker text raises ValueChanged whenever the value changes.
         ' DateTimePicker2_ValueChanged, and with it subKakikomi, can therefore run here before the
         ' first page below is loaded.
-        DateTimePicker1.Text = intMyYya & "/" & strMyMon & "/" & strMyDay
-        DateTimePicker2.Text = intMyYya & "/" & strMyMon & "/" & strMyDay
+        DateTimePicker1.Text = intMyYear & "/" & strMyMon & "/" & strMyDay
+        DateTimePicker2.Text = intMyYear & "/" & strMyMon & "/" & strMyDay
         ' Every stored date text must convert to a date, because Year, Month and Day convert it
         ' and raise an error otherwise. Matching entries are taken in table order, which
         ' subKakikomi keeps sorted, so the page lists the day in time order.
         For i = 0 To intYMDKAzu - 1
-            If intMyYya = Year(strYMDDate(i, 0)) And intMyMon = Month(strYMDDate(i, 0)) And intMyDay = Microsoft.VisualBasic.Day(strYMDDate(i, 0)) Then
+            If intMyYear = Year(strYMDDate(i, 0)) And intMyMon = Month(strYMDDate(i, 0)) And intMyDay = Microsoft.VisualBasic.Day(strYMDDate(i, 0)) Then
                 Select Case intCount
                     Case 1
                         TextBox1.Text = strYMDDate(i, 0)
@@ -648,7 +648,7 @@ Public Class Form2
         For i = 0 To intYMDKAzu - 1
             ' The screen is reloaded from the table because sorting can move entries. Positions
             ' taken before the save would then point at other entries.
-            If intMyYya = Year(strYMDDate(i, 0)) And intMyMon = Month(strYMDDate(i, 0)) And intMyDay = Microsoft.VisualBasic.Day(strYMDDate(i, 0)) Then
+            If intMyYear = Year(strYMDDate(i, 0)) And intMyMon = Month(strYMDDate(i, 0)) And intMyDay = Microsoft.VisualBasic.Day(strYMDDate(i, 0)) Then
                 Select Case intCount
                     Case intTugi * 8 + 1
                         TextBox1.Text = strYMDDate(i, 0)
@@ -772,7 +772,7 @@ Public Class Form2
         ' The ▼ marker is only set once a page was filled, so clicking the empty label does
         ' nothing.
         If intTugi <> 0 And Label12.Text <> "" Then
-            Call subHenkoCeku()
+            Call subHenkoCheku()
             If blnHenkou Then
                 blnHenkou = False
                 Exit Sub
@@ -840,7 +840,7 @@ Public Class Form2
             ' entries 9 to 16 of the day are shown as page 2.
             Label4.Text = intTugi + 1
             For i = 0 To intYMDKAzu - 1
-                If intMyYya = Year(strYMDDate(i, 0)) And intMyMon = Month(strYMDDate(i, 0)) And intMyDay = Microsoft.VisualBasic.Day(strYMDDate(i, 0)) Then
+                If intMyYear = Year(strYMDDate(i, 0)) And intMyMon = Month(strYMDDate(i, 0)) And intMyDay = Microsoft.VisualBasic.Day(strYMDDate(i, 0)) Then
                     Select Case intCount
                         Case intTugi * 8 + 1
                             TextBox1.Text = strYMDDate(i, 0)
@@ -921,7 +921,7 @@ Public Class Form2
     Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click
         Dim i As Integer, intCount As Integer = 1
         If intTugi > 0 And Label1.Text <> "" Then
-            Call subHenkoCeku()
+            Call subHenkoCheku()
             If blnHenkou Then
                 blnHenkou = False
                 Exit Sub
@@ -991,7 +991,7 @@ Public Class Form2
             intPozisyon(7) = 0
             Label4.Text = intTugi + 1
             For i = 0 To intYMDKAzu - 1
-                If intMyYya = Year(strYMDDate(i, 0)) And intMyMon = Month(strYMDDate(i, 0)) And intMyDay = Microsoft.VisualBasic.Day(strYMDDate(i, 0)) Then
+                If intMyYear = Year(strYMDDate(i, 0)) And intMyMon = Month(strYMDDate(i, 0)) And intMyDay = Microsoft.VisualBasic.Day(strYMDDate(i, 0)) Then
                     Select Case intCount
                         Case intTugi * 8 + 1
                             TextBox1.Text = strYMDDate(i, 0)
@@ -1076,7 +1076,7 @@ Public Class Form2
     ''' Compares every box with its snapshot and stops at the first difference. On OK the rows are
     ''' saved and the flag is cleared. On Cancel the flag stays True for the caller to act on.
     ''' </summary>
-    Private Sub subHenkoCeku()
+    Private Sub subHenkoCheku()
         If TextBox1.Text <> strT1 Then
             blnHenkou = True
         ElseIf TextBox2.Text <> strT2 Then
@@ -1137,7 +1137,7 @@ Public Class Form2
     ''' Pending edits are offered for saving when the form closes.
     ''' </summary>
     Private Sub Form2_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        subHenkoCeku()
+        subHenkoCheku()
     End Sub
     ''' <summary>
     ''' Sorts the table by building one fixed-width text per entry: the date padded to 20
@@ -1360,7 +1360,7 @@ Public Class Form2
     ''' are saved here without a prompt.
     ''' </summary>
     Private Sub DateTimePicker2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker2.ValueChanged
-        intMyYya = Year(DateTimePicker2.Text)
+        intMyYear = Year(DateTimePicker2.Text)
         intMyMon = Month(DateTimePicker2.Text)
         intMyDay = Microsoft.VisualBasic.Day(DateTimePicker2.Text)
         DateTimePicker1.Text = DateTimePicker2.Text

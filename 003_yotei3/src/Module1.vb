@@ -5,7 +5,7 @@ Module Module1
     ''' </summary>
     Public strYMDDate(366, 2) As String
 
-    Public intMyYya As Integer
+    Public intMyYear As Integer
     Public intMyMon As Integer
     Public intMyDay As Integer
 
@@ -124,7 +124,7 @@ Module Module1
             Next i
             FileClose(1)
         End If
-        intMyYya = Year(Now)
+        intMyYear = Year(Now)
         intMyMon = Month(Now)
         intMyDay = Microsoft.VisualBasic.Day(Now)
         Application.Run(New Form2)
